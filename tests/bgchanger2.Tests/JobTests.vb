@@ -146,6 +146,11 @@ Public Class JobTests
     <Fact>
     Public Sub OptionsOkStoresTheDialogValuesAndCancelLeavesThem()
         Dim settings As bgchanger2.My.MySettings = bgchanger2.My.MySettings.Default
+        settings.BGRandomize = False
+        settings.BGStart = False
+        settings.BGMinimize = False
+        settings.BGTips = True
+        settings.Save()
         Dim main As bgchanger2.BGChangerForm = bgchanger2.My.MyProject.Forms.BGChangerForm
         Assert.True(OnModal(Sub(box)
                     Dim options As bgchanger2.BGOptionsDialog = DirectCast(box, bgchanger2.BGOptionsDialog)
