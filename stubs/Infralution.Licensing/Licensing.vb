@@ -1,7 +1,6 @@
 ' Stand-in for the Infralution.Licensing library, which no package registry serves. It holds only
 ' the members that bgchanger2 calls. It validates no license key and makes none: GetLicense and
 ' LicenseInstallForm.ShowDialog always refuse. EvaluationMonitor keeps the real trial record.
-Imports System.IO
 
 Public Class EncryptedLicense
     Public ProductInfo As String
