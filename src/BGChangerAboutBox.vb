@@ -3,7 +3,7 @@ Imports Infralution.Licensing
 
 Public NotInheritable Class BGChangerAboutBox
 
-    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub BGChangerAboutBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set the title of the form.
         Dim applicationTitle As String
         ' An empty assembly title falls back to the assembly name without its extension.
