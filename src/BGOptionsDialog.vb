@@ -15,8 +15,8 @@ Public Class BGOptionsDialog
         Try
             ' TimeUpDown.Minimum is 5 and setting Value below it throws, so a smaller stored
             ' interval such as 0 is raised to 5 first.
-            If My.Settings.BGTime < 5 Then
-                My.Settings.BGTime = 5
+            If My.Settings.BGTime < Me.TimeUpDown.Minimum Then
+                My.Settings.BGTime = Me.TimeUpDown.Minimum
                 Me.TimeUpDown.Value = My.Settings.BGTime
             Else
                 Me.TimeUpDown.Value = My.Settings.BGTime
